@@ -102,7 +102,8 @@ Public Class Form_Main_Tests
         Assert.True(Wait_For(Function() Result_Lines().Length >= 2, 15))
         Assert.StartsWith("Error #", G_Form.Label_Errors.Text)
         G_Form.Button_StartStop.PerformClick()
-        Assert.Contains("received: ", Result_Lines()(Result_Lines().Length - 2))
+        Dim V_Lines() As String = Result_Lines()
+        Assert.Contains("received: ", V_Lines(V_Lines.Length - 2))
     End Sub
 
     <Fact>
@@ -182,8 +183,9 @@ Public Class Form_Main_Tests
         Dim V_Shown As Boolean = False
         Answer_Dialog(Function() Open_Dialog("DalleZo - Information") IsNot Nothing,
                       Sub()
-                          V_Shown = Open_Dialog("DalleZo - Information") IsNot Nothing
-                          Open_Dialog("DalleZo - Information")?.Close()
+                          Dim V_Box As Form = Open_Dialog("DalleZo - Information")
+                          V_Shown = V_Box IsNot Nothing
+                          V_Box?.Close()
                       End Sub)
         G_Form.Button_Help.PerformClick()
         Assert.True(V_Shown)
