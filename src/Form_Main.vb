@@ -55,10 +55,10 @@ Public Class Form_Main
 
     Private Sub Form_Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' When maximized, only the flag is saved, so the last normal bounds are kept for
-        ' restoring.
+        ' restoring; when minimized, nothing is saved, so the last saved state is kept.
         If Me.WindowState = FormWindowState.Maximized Then
             My.Settings.Form_Main_Maximized = True
-        Else
+        ElseIf Me.WindowState = FormWindowState.Normal Then
             My.Settings.Form_Main_Maximized = False
             My.Settings.Form_Main_Height = Me.Height
             My.Settings.Form_Main_Width = Me.Width
