@@ -203,6 +203,7 @@ ERROR_Process_Result:
             Beep()
         End If
 
+        V_Ping.Dispose()
         Return V_Result
 
     End Function

@@ -127,6 +127,7 @@ Public Class Form_Traceroute
             ' Lets a Close click run between hops, so that G_StopNow ends the loop.
             My.Application.DoEvents()                                                'make sure that the application is still responsive
         End While
+        Trace_Sender.Dispose()
 
         'Show the last line of the trace here
         If Trace_Is_Successfull = True Then
