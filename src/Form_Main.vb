@@ -269,10 +269,10 @@ ERROR_Process_Result:
     End Sub
 
     Private Sub Button_Traceroute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Traceroute.Click
-        Dim V_Result As String = Trim(TextBox_HostOrIP.Text)
-        If Len(V_Result) > 0 Then
+        Dim V_HostOrIP As String = Trim(TextBox_HostOrIP.Text)
+        If Len(V_HostOrIP) > 0 Then
             ' The trimmed host is handed to the default Form_Traceroute instance through its Tag.
-            Form_Traceroute.Tag = V_Result
+            Form_Traceroute.Tag = V_HostOrIP
             Form_Traceroute.ShowDialog()
         Else
             Beep()
